@@ -45,6 +45,8 @@ Module Mod_Function
 
             End Using
 
+            Log_Write = True
+
         Catch ex As Exception
             ' Any failure is reported to the user, not thrown to the caller.
             MsgBox(ex.Message)

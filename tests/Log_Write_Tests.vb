@@ -13,7 +13,7 @@ Public Class Log_Write_Tests
     Public Sub Log_Write_creates_the_daily_file_once_and_appends_each_entry_in_order()
         File.Delete(LogFilePath)
         Try
-            Log_Write("first line")
+            Assert.True(Log_Write("first line"))
             Log_Write("second line")
             Assert.Matches("^ Log File Create " & Entry("first line") & Entry("second line") & "$", File.ReadAllText(LogFilePath))
         Finally
