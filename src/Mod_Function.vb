@@ -23,9 +23,7 @@ Module Mod_Function
             End If
 
             ' Create a file to write to.
-            Dim sw1 As StreamWriter = File.AppendText(LogFilePath)
-
-            Using (sw1)
+            Using sw1 As StreamWriter = File.AppendText(LogFilePath)
                 ' The header written at creation has no line break, so each entry starts on a new
                 ' line.
                 sw1.Write(vbNewLine & " Log Entry : ")
